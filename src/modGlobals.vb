@@ -41,8 +41,10 @@ Public Module modGlobals
 			' xlSheetNm gives "[Book]Sheet"; text after the last "]" is the sheet name, and with
 			' no "]" the -1 keeps it whole.
 			lngPos = sheetName.LastIndexOf("]")
+			Dim book As Object = XL
+			If lngPos > 0 Then book = XL.Workbooks(sheetName.Substring(1, lngPos - 1))
 			sheetName = sheetName.Substring(lngPos + 1)
-			With XL.Sheets(sheetName)
+			With book.Sheets(sheetName)
 				' ExcelReference rows and columns are zero-based but Cells is one-based, so
 				' RowFirst 0, ColumnFirst 2 becomes C1.
 				GetRangeFromDNA = XL.Range(.Cells(dnaRng.RowFirst + 1, dnaRng.ColumnFirst + 1), .Cells(dnaRng.RowLast + 1, dnaRng.ColumnLast + 1))

@@ -1,11 +1,16 @@
 ' Stand-in for Excel, a host program that can't be had here.
 Namespace Global.Excel
 	Public Class Application
-		Public ReadOnly Sheets As New Dictionary(Of String, Worksheet)
+		Inherits Workbook
+		Public ReadOnly Workbooks As New Dictionary(Of String, Workbook)
 
 		Public Function Range(first As Range, last As Range) As Range
 			Return New Range With {.Sheet = first.Sheet, .First = first.First, .Last = last.Last}
 		End Function
+	End Class
+
+	Public Class Workbook
+		Public ReadOnly Sheets As New Dictionary(Of String, Worksheet)
 	End Class
 
 	Public Class Worksheet
@@ -23,8 +28,8 @@ Namespace Global.Excel
 		Public ReadOnly Property Value2 As Object
 			Get
 				Dim values(Last.Row - First.Row, Last.Column - First.Column) As Object
-				For r As Integer = 0 To Last.Row - First.Row
-					For c As Integer = 0 To Last.Column - First.Column
+				For r As Integer = 0 To UBound(values)
+					For c As Integer = 0 To UBound(values, 2)
 						values(r, c) = Sheet.Values.GetValueOrDefault((First.Row + r, First.Column + c))
 					Next
 				Next

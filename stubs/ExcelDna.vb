@@ -1,4 +1,4 @@
-' Stand-in for ExcelDna.Integration, which NuGet does not serve here; Excel answers xlSheetNm alone.
+' Stand-in for ExcelDna.Integration, which NuGet does not serve here.
 Namespace Global.ExcelDna.Integration
 	Public Class ExcelReference
 		Public ReadOnly RowFirst, RowLast, ColumnFirst, ColumnLast As Integer
